@@ -162,7 +162,6 @@ Partial Class Form1
         '
         'Button5
         '
-        Me.Button5.Enabled = False
         Me.Button5.Location = New System.Drawing.Point(768, 379)
         Me.Button5.Name = "Button5"
         Me.Button5.Size = New System.Drawing.Size(739, 103)

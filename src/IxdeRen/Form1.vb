@@ -111,6 +111,7 @@ Public Class Form1
         gp.AddArc(New Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
         gp.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
         gp.AddArc(New Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
+        gp.CloseFigure()
         btn.Region = New Region(gp)
     End Sub
 
@@ -131,6 +132,15 @@ Public Class Form1
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim b As New Buchungsliste
         b.ShowDialog()
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        Reservierung_JallaDor.Form1.Show()
+    End Sub
+
+    Private Sub EinstellungenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EinstellungenToolStripMenuItem1.Click
+        Dim einstellungen As New Einstellungen
+        einstellungen.ShowDialog()
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click

@@ -110,7 +110,7 @@ Public Class pdfcreate
         Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(Application.StartupPath & "\" & "Temp.pdf", FileMode.Create))
         '---------------------------------------
         Dim Schrift As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10)
-        Dim fontbold As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10, Font.ITALIC)
+        Dim fontbold As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10, iTextSharp.text.Font.ITALIC)
         doc.Open()
         '==================================================================
         doc.Add(tabelle_rechnr(anreiserech, abreiserech, naechterech, "", "", personerech, preisrech, ezzuschlagrech, haustierrech, sonstpreisrech, rechpreisexkl))
@@ -372,7 +372,7 @@ Public Class pdfcreate
         If farbeindex = 1 Then
             farbe = BaseColor.WHITE
         ElseIf farbeindex = 2 Then
-            farbe = BaseColor.LIGHT_GRAY
+            farbe = BaseColor.LightGray
         ElseIf farbeindex = 3 Then
             farbe = BaseColor.GREEN
         ElseIf farbeindex = 4 Then

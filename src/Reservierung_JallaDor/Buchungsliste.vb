@@ -12,6 +12,16 @@ Public Class Buchungsliste
     Dim dataReader As OleDbDataReader
     Dim adt As New OleDbDataAdapter
     Dim ds As New DataSet
+    Public Datum As Date
+    Public Jahr As Integer
+
+    ''' <summary>
+    ''' Shows the bookings of Datum; may be called before the form is loaded.
+    ''' </summary>
+    Sub Datumsetzen()
+        myConnection = New OleDbConnection(connectionString)
+        DateTimePicker1.Value = Datum
+    End Sub
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim b As LinearGradientBrush = New LinearGradientBrush(rect, Color.White, Color.Aquamarine, LinearGradientMode.ForwardDiagonal)

@@ -40,7 +40,7 @@ Public Class Einzelrechnung
             End If
         Next
     End Sub
-    Private Sub RoundCornerButton(ByVal btn As Button, ByVal hintergrund As Color)
+    Shared Sub RoundCornerButton(ByVal btn As Button, ByVal hintergrund As Color)
         btn.FlatStyle = FlatStyle.Flat
         btn.BackColor = hintergrund
         btn.ForeColor = Color.White
@@ -54,6 +54,7 @@ Public Class Einzelrechnung
         shape.AddArc(New Drawing.Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
         shape.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
         shape.AddArc(New Drawing.Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
+        shape.CloseFigure()
         btn.Region = New Region(shape)
     End Sub
 

@@ -160,8 +160,7 @@ Public Class Form1
         ' Colours are reset before scanning so marks from the last date do not remain.
         belegunsreset()
 
-        Dim switchMonat As Integer
-        switchMonat = 1
+        Static switchMonat As Integer = 1
         Dim nach_datum As New List(Of String)
         While readerReservierung.Read
             'Durchlaufen aller Zimmer wegen Kontrolle Datum
@@ -188,6 +187,7 @@ Public Class Form1
                                 switchMonat = -1
                                 loadKalender()
                                 MonthCalendar1_DateChanged(sender, e)
+                                switchMonat = 1
                                 Exit Sub
                             End If
                             ' An entry counts for a room only when it reads name.month.year, e.g.

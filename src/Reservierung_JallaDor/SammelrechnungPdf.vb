@@ -308,7 +308,7 @@ Public Class SammelrechnungPdf
         If farbeindex = 1 Then
             farbe = iTextSharp.text.BaseColor.WHITE
         ElseIf farbeindex = 2 Then
-            farbe = iTextSharp.text.BaseColor.LIGHT_GRAY
+            farbe = iTextSharp.text.BaseColor.LightGray
         ElseIf farbeindex = 3 Then
             farbe = iTextSharp.text.BaseColor.GREEN
         ElseIf farbeindex = 4 Then

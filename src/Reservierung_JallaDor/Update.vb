@@ -18,7 +18,7 @@ Public Class update
         ProgressBar1.MarqueeAnimationSpeed = 50
         ProgressBar1.Visible = True
         'Startfenster wird konfiguriert
-        Label4.Text = "Aktuelle Version: " & Form1.version
+        Label4.Text = "Aktuelle Version: " & IxdeRen.Form1.version
         tim = 0 'Timer wird auf Anfang gesetzt
         Label2.Text = "Internetverbindung wird geprüft" 'Ändert den Text im Fenster
         Timer3.Interval = 100
@@ -68,7 +68,7 @@ Public Class update
             Label3.Visible = True
             Label4.Visible = True
             Label3.Text = "Updates suchen: Ok"
-            Label4.Text = "Aktuelle Version: " & Form1.version & vbNewLine & "Neueste Version: " & teil(0)
+            Label4.Text = "Aktuelle Version: " & IxdeRen.Form1.version & vbNewLine & "Neueste Version: " & teil(0)
             Label2.Visible = False
             ProgressBar1.Visible = False
             Label1.Top = Label2.Top
@@ -76,7 +76,7 @@ Public Class update
             Label4.Top = Label3.Top + 30
             Label5.Top = Label4.Top + 50
             abbrechbtn.Visible = True
-            If CDbl(Form1.version) < CDbl(teil(0)) Then
+            If CDbl(IxdeRen.Form1.version) < CDbl(teil(0)) Then
                 updatebtn.Enabled = True
                 updatebtn.Visible = True
                 Label5.Visible = True

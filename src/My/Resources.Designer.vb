@@ -1,0 +1,20 @@
+Namespace My.Resources
+    Friend Module Resources
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If resourceMan Is Nothing Then
+                    resourceMan = New Global.System.Resources.ResourceManager("Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property Untitled_design__10_() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Untitled_design__10_"), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+    End Module
+End Namespace
