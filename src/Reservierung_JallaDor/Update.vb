@@ -59,7 +59,7 @@ Public Class update
     End Sub
     Sub updates()
         Try
-            Dim objHttpRequest As HttpWebRequest = WebRequest.Create("https://updates.example/version.txt")
+            Dim objHttpRequest As HttpWebRequest = WebRequest.Create(My.Settings.updateurl)
             Dim objHttpResponse As HttpWebResponse = objHttpRequest.GetResponse()
             Dim objReader As New StreamReader(objHttpResponse.GetResponseStream())
             Dim information As String = objReader.ReadToEnd()

@@ -1,0 +1,78 @@
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' Shared steps of the tests: a fresh database from the schema, reading and writing it, and a
+''' watcher that answers every modal window a step opens, so that no test waits on one.
+''' </summary>
+Module Hilfe
+    ''' <summary>
+    ''' Makes a database file from schema.sql and points the program's setting at it.
+    ''' </summary>
+    Function NeueDatenbank() As String
+        Dim pfad = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".accdb")
+        SqliteConnection.CreateFile(pfad)
+        Ausfuehren(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")), pfad)
+        Global.My.MySettings.Default.datenbank = pfad
+        Return pfad
+    End Function
+
+    Sub Ausfuehren(sql As String, Optional pfad As String = Nothing)
+        Using verbindung As New SqliteConnection("Data Source=" & If(pfad, Global.My.MySettings.Default.datenbank))
+            verbindung.Open()
+            Using befehl As New SqliteCommand(sql, verbindung)
+                befehl.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Function Abfrage(sql As String) As DataTable
+        Dim tabelle As New DataTable()
+        Using verbindung As New SqliteConnection("Data Source=" & Global.My.MySettings.Default.datenbank)
+            Dim adapter As New SqliteDataAdapter(sql, verbindung)
+            adapter.Fill(tabelle)
+        End Using
+        Return tabelle
+    End Function
+
+    ''' <summary>
+    ''' Runs aktion and answers each modal window it opens: beiFenster may act on a form first,
+    ''' then the form is closed; a message box is answered with its last button (No, OK, Cancel).
+    ''' Returns the texts of the windows, for a message box its message.
+    ''' </summary>
+    Function Dialoge(aktion As Action, Optional beiFenster As Action(Of Form) = Nothing) As List(Of String)
+        Dim texte As New List(Of String)
+        Dim gesehen As New HashSet(Of Form)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each fenster In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Not fenster.Modal OrElse Not fenster.Visible OrElse Not gesehen.Add(fenster) Then Continue For
+                    Dim meldung = fenster.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    If meldung IsNot Nothing Then
+                        texte.Add(meldung.GetValue(fenster))
+                        fenster.DialogResult = fenster.Controls.OfType(Of Button)().Last().DialogResult
+                    Else
+                        texte.Add(fenster.Text)
+                        If beiFenster IsNot Nothing Then beiFenster(fenster)
+                        fenster.Close()
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            aktion()
+        Finally
+            timer.Dispose()
+        End Try
+        Return texte
+    End Function
+
+    ''' <summary>
+    ''' Clicks a cell as the user does, raising the grid's CellClick.
+    ''' </summary>
+    Sub Zelleklicken(grid As DataGridView, zeile As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, zeile)})
+    End Sub
+End Module
