@@ -16,7 +16,8 @@ Namespace System.Data.OleDb
         Public Sub New(connectionString As String)
             Dim teile As New Common.DbConnectionStringBuilder With {.ConnectionString = connectionString}
             Dim datei As String = If(teile.ContainsKey("Data Source"), CStr(teile("Data Source")), "")
-            Sqlite = New SqliteConnection("Data Source=" & datei & ";FailIfMissing=True;Default Timeout=5")
+            ' WAL lets one form read while another writes.
+            Sqlite = New SqliteConnection("Data Source=" & datei & ";FailIfMissing=True;Default Timeout=5;Journal Mode=Wal")
         End Sub
 
         Public ReadOnly Property State As ConnectionState
@@ -27,9 +28,6 @@ Namespace System.Data.OleDb
 
         Public Sub Open()
             Sqlite.Open()
-            Using wal As New SqliteCommand("PRAGMA journal_mode=WAL", Sqlite)
-                wal.ExecuteNonQuery()
-            End Using
         End Sub
 
         Public Sub Close()
@@ -79,21 +77,25 @@ Namespace System.Data.OleDb
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(Sqlite().ExecuteReader())
+            Return New OleDbDataReader(Sqlite())
         End Function
 
         Public Function ExecuteNonQuery() As Integer
-            Return Sqlite().ExecuteNonQuery()
+            Using cmd = Sqlite()
+                Return cmd.ExecuteNonQuery()
+            End Using
         End Function
     End Class
 
     Public Class OleDbDataReader
         Implements IDisposable
 
+        Private ReadOnly cmd As SqliteCommand
         Private ReadOnly reader As SqliteDataReader
 
-        Friend Sub New(reader As SqliteDataReader)
-            Me.reader = reader
+        Friend Sub New(cmd As SqliteCommand)
+            Me.cmd = cmd
+            reader = cmd.ExecuteReader()
         End Sub
 
         Default Public ReadOnly Property Item(name As String) As Object
@@ -108,10 +110,11 @@ Namespace System.Data.OleDb
 
         Public Sub Close()
             reader.Close()
+            cmd.Dispose()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            reader.Dispose()
+            Close()
         End Sub
     End Class
 
@@ -130,11 +133,15 @@ Namespace System.Data.OleDb
         End Sub
 
         Public Function Fill(dataSet As DataSet) As Integer
-            Return New SqliteDataAdapter(SelectCommand.Sqlite()).Fill(dataSet)
+            Using adapter As New SqliteDataAdapter(SelectCommand.Sqlite())
+                Return adapter.Fill(dataSet)
+            End Using
         End Function
 
         Public Function Fill(dataTable As DataTable) As Integer
-            Return New SqliteDataAdapter(SelectCommand.Sqlite()).Fill(dataTable)
+            Using adapter As New SqliteDataAdapter(SelectCommand.Sqlite())
+                Return adapter.Fill(dataTable)
+            End Using
         End Function
     End Class
 End Namespace

@@ -19,7 +19,7 @@ Module Hilfe
     End Function
 
     Sub Ausfuehren(sql As String, Optional pfad As String = Nothing)
-        Using verbindung As New SqliteConnection("Data Source=" & If(pfad, Global.My.MySettings.Default.datenbank))
+        Using verbindung As New SqliteConnection("Data Source=" & If(pfad, Global.My.MySettings.Default.datenbank) & ";Journal Mode=Wal")
             verbindung.Open()
             Using befehl As New SqliteCommand(sql, verbindung)
                 befehl.ExecuteNonQuery()
@@ -29,7 +29,7 @@ Module Hilfe
 
     Function Abfrage(sql As String) As DataTable
         Dim tabelle As New DataTable()
-        Using verbindung As New SqliteConnection("Data Source=" & Global.My.MySettings.Default.datenbank)
+        Using verbindung As New SqliteConnection("Data Source=" & Global.My.MySettings.Default.datenbank & ";Journal Mode=Wal")
             Dim adapter As New SqliteDataAdapter(sql, verbindung)
             adapter.Fill(tabelle)
         End Using
@@ -44,20 +44,27 @@ Module Hilfe
     Function Dialoge(aktion As Action, Optional beiFenster As Action(Of Form) = Nothing) As List(Of String)
         Dim texte As New List(Of String)
         Dim gesehen As New HashSet(Of Form)
+        Dim fehler As Exception = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
                 For Each fenster In Application.OpenForms.Cast(Of Form)().ToList()
                     If Not fenster.Modal OrElse Not fenster.Visible OrElse Not gesehen.Add(fenster) Then Continue For
-                    Dim meldung = fenster.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    If meldung IsNot Nothing Then
-                        texte.Add(meldung.GetValue(fenster))
-                        fenster.DialogResult = fenster.Controls.OfType(Of Button)().Last().DialogResult
-                    Else
-                        texte.Add(fenster.Text)
-                        If beiFenster IsNot Nothing Then beiFenster(fenster)
-                        fenster.Close()
+                    Dim art = fenster.GetType()
+                    If art.Name = "MessageBoxForm" Then
+                        Dim feld = Function(name As String) art.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(fenster)
+                        texte.Add(feld("msgbox_text"))
+                        Dim knoepfe As MessageBoxButtons = feld("msgbox_buttons")
+                        fenster.DialogResult = If(knoepfe = MessageBoxButtons.YesNo OrElse knoepfe = MessageBoxButtons.YesNoCancel, DialogResult.No, DialogResult.OK)
+                        Continue For
                     End If
+                    texte.Add(fenster.Text)
+                    Try
+                        If beiFenster IsNot Nothing Then beiFenster(fenster)
+                    Catch ex As Exception
+                        fehler = If(fehler, ex)
+                    End Try
+                    fenster.Close()
                 Next
             End Sub
         timer.Start()
@@ -66,6 +73,7 @@ Module Hilfe
         Finally
             timer.Dispose()
         End Try
+        If fehler IsNot Nothing Then Throw New Exception("Fehler im geöffneten Fenster", fehler)
         Return texte
     End Function
 
