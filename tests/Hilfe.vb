@@ -59,12 +59,16 @@ Module Hilfe
                         Continue For
                     End If
                     texte.Add(fenster.Text)
-                    Try
-                        If beiFenster IsNot Nothing Then beiFenster(fenster)
-                    Catch ex As Exception
-                        fehler = If(fehler, ex)
-                    End Try
-                    fenster.Close()
+                    ' Run outside the tick, so that a window opened by beiFenster is answered too.
+                    fenster.BeginInvoke(
+                        Sub()
+                            Try
+                                If beiFenster IsNot Nothing Then beiFenster(fenster)
+                            Catch ex As Exception
+                                fehler = If(fehler, ex)
+                            End Try
+                            fenster.Close()
+                        End Sub)
                 Next
             End Sub
         timer.Start()
@@ -75,6 +79,16 @@ Module Hilfe
         End Try
         If fehler IsNot Nothing Then Throw New Exception("Fehler im geöffneten Fenster", fehler)
         Return texte
+    End Function
+
+    ''' <summary>
+    ''' The text of a PDF as Debian's pdftotext reads it, each run of white space as one blank.
+    ''' </summary>
+    Function PdfText(pfad As String) As String
+        Dim start As New ProcessStartInfo("pdftotext", "-layout -enc UTF-8 """ & pfad & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Using prozess = Process.Start(start)
+            Return Text.RegularExpressions.Regex.Replace(prozess.StandardOutput.ReadToEnd(), "\s+", " ")
+        End Using
     End Function
 
     ''' <summary>

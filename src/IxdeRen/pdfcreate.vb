@@ -107,7 +107,8 @@ Public Class pdfcreate
         Dim doc As Document = New Document(PageSize.A4, 55, 40, 290, 80)
         ' Temp.pdf in the program folder is overwritten on every run and is only the input for the
         ' stamping pass.
-        Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(Application.StartupPath & "\" & "Temp.pdf", FileMode.Create))
+        Dim tempdatei As New FileStream(Application.StartupPath & "\" & "Temp.pdf", FileMode.Create)
+        Dim writer As PdfWriter = PdfWriter.GetInstance(doc, tempdatei)
         '---------------------------------------
         Dim Schrift As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10)
         Dim fontbold As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10, iTextSharp.text.Font.ITALIC)
@@ -162,6 +163,8 @@ Public Class pdfcreate
 
         '----------------------------------------------------------------------------------------------------
         doc.Close()
+        ' The PDF writer leaves the stream open, so it is closed here before Temp.pdf is read back.
+        tempdatei.Close()
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         Dim RechLogo As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(System.Windows.Forms.Application.StartupPath & "\" & "logo2.png") 'Logo
         ' Reading Temp.pdf back needs the doc.Close above, which finishes writing the file.
@@ -169,7 +172,8 @@ Public Class pdfcreate
         Dim stampcounter As Integer = 1
         Dim ustdirect As PdfContentByte
         ' FileMode.Create overwrites an earlier invoice with the same date and ID.
-        Dim rechstamp As PdfStamper = New PdfStamper(temprechpdf, New FileStream(exportort, FileMode.Create))
+        Dim rechdatei As New FileStream(exportort, FileMode.Create)
+        Dim rechstamp As PdfStamper = New PdfStamper(temprechpdf, rechdatei)
         Dim hbase As BaseFont = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.TIMES_BOLDITALIC, BaseFont.CP1252, True)
         Dim tbase As BaseFont = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.TIMES_ROMAN, BaseFont.CP1252, True)
         Dim courbase As BaseFont = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER_BOLD, BaseFont.CP1252, True)
@@ -273,6 +277,7 @@ Public Class pdfcreate
             stampcounter += 1
         End While
         rechstamp.Close()
+        rechdatei.Close()
         temprechpdf.Close()
         AxAcroPDF1.src = pfad & "\" & rechfuerOP
         AxAcroPDF1.setView("Fit")

@@ -17,8 +17,8 @@ Public Class SammelrechnungPdf
     Dim ds As New DataSet
     Dim eintrag As PdfPCell
     ''' <summary>
-    ''' Starts at 0 with the form and is only raised by tabelle_rechnr, so one form instance builds
-    ''' one invoice.
+    ''' Set to 0 when an invoice is begun and only raised by tabelle_rechnr; the program shows the
+    ''' same form instance for every invoice.
     ''' </summary>
     Dim gesamtsumme As Double
     ''' <summary>
@@ -34,7 +34,7 @@ Public Class SammelrechnungPdf
 
     End Sub
     Sub pdf_erstellen()
-
+        gesamtsumme = 0
         myConnection.Open()
         cmd = New OleDbCommand("SELECT * FROM Plattformdata WHERE Plattform = ?", myConnection)
         ' OLE DB parameters are matched by position to the ?, not by name.
@@ -86,7 +86,8 @@ Public Class SammelrechnungPdf
         Dim doc As New Document(PageSize.A4, 55, 40, 290, 100)
         ' First pass writes only the body to Temp.pdf in the program folder. It is overwritten on
         ' every run and read back by the stamper.
-        Dim pWriter As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(Application.StartupPath & "\Temp.pdf", FileMode.Create))
+        Dim tempdatei As New FileStream(Application.StartupPath & "\Temp.pdf", FileMode.Create)
+        Dim pWriter As PdfWriter = PdfWriter.GetInstance(doc, tempdatei)
         Dim fontText = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10)
         Dim fontTextkursiv = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10, 2)
 
@@ -125,12 +126,15 @@ Public Class SammelrechnungPdf
 
         ' Temp.pdf is complete only after Close, so this must come before the PdfReader opens it.
         doc.Close()
+        ' The PDF writer leaves the stream open, so it is closed here before Temp.pdf is read back.
+        tempdatei.Close()
 
         Dim p_logo = Image.GetInstance(Application.StartupPath & "\logo2.png")
         Dim reader As PdfReader = New PdfReader(Application.StartupPath & "\Temp.pdf")
         Dim i1 As Integer = 0
         Dim over As PdfContentByte
-        Dim die_Pdf = New PdfStamper(reader, New IO.FileStream(file, FileMode.Create))
+        Dim pdfdatei As New IO.FileStream(file, FileMode.Create)
+        Dim die_Pdf = New PdfStamper(reader, pdfdatei)
 
         Dim bfTimesBoldItalic As BaseFont = BaseFont.CreateFont("Times-BoldItalic", BaseFont.CP1252, BaseFont.EMBEDDED)
         Dim bftimes As BaseFont = BaseFont.CreateFont("Times-Roman", BaseFont.CP1252, BaseFont.EMBEDDED)
@@ -235,6 +239,7 @@ Public Class SammelrechnungPdf
         End While
 
         die_Pdf.Close()
+        pdfdatei.Close()
         reader.Close()
 
         MsgBox(ordner & "\" & dateiname)
