@@ -8,9 +8,14 @@ Imports Mono.Data.Sqlite
 ''' </summary>
 Module Hilfe
     ''' <summary>
-    ''' Makes a database file from schema.sql and points the program's setting at it.
+    ''' Makes a database file from schema.sql and points the program's setting at it. The default
+    ''' instances of the windows are dropped, so that each test starts as the program does.
     ''' </summary>
     Function NeueDatenbank() As String
+        Dim fenster = Global.My.MyProject.Forms
+        For Each eigenschaft In fenster.GetType().GetProperties()
+            eigenschaft.SetValue(fenster, Nothing)
+        Next
         Dim pfad = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".accdb")
         SqliteConnection.CreateFile(pfad)
         Ausfuehren(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql")), pfad)
@@ -38,7 +43,8 @@ Module Hilfe
 
     ''' <summary>
     ''' Runs aktion and answers each modal window it opens: beiFenster may act on a form first,
-    ''' then the form is closed; a message box is answered with its last button (No, OK, Cancel).
+    ''' then the form is closed unless beiFenster gave it a DialogResult; a message box is answered
+    ''' with No where it asks yes or no, else with OK.
     ''' Returns the texts of the windows, for a message box its message.
     ''' </summary>
     Function Dialoge(aktion As Action, Optional beiFenster As Action(Of Form) = Nothing) As List(Of String)
@@ -67,7 +73,7 @@ Module Hilfe
                             Catch ex As Exception
                                 fehler = If(fehler, ex)
                             End Try
-                            fenster.Close()
+                            If fenster.DialogResult = DialogResult.None Then fenster.Close()
                         End Sub)
                 Next
             End Sub

@@ -82,9 +82,10 @@ Public Class Einstellungen
         zimmerinfo()
 
         Try
-            ' Image.FromFile keeps the file open while the image is in use. The catch leaves the
-            ' box empty when the file can't be loaded.
-            PictureBox1.Image = Image.FromFile(My.Settings.Bild)
+            ' The image keeps the file open while it is in use (read through File, which takes
+            ' the backslash path on every system). The catch leaves the box empty when the file
+            ' can't be loaded.
+            PictureBox1.Image = Image.FromStream(File.OpenRead(My.Settings.Bild))
         Catch
             ' hier muss nichts stehen Keine Datei vorhanden oder Programmordner beschädigt
         End Try
@@ -367,7 +368,7 @@ Public Class Einstellungen
         ' Stores the copy's path, so the logo no longer depends on the file the user picked.
         My.Settings.Bild = Path.GetDirectoryName(Application.ExecutablePath) & "\Picture" & Path.GetFileName(OpenFileDialog1.FileName)
         My.Settings.Save()
-        PictureBox1.Image = Image.FromFile(My.Settings.Bild)
+        PictureBox1.Image = Image.FromStream(File.OpenRead(My.Settings.Bild))
     End Sub
 #End Region
 
