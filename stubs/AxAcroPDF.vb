@@ -8,6 +8,10 @@ Namespace AxAcroPDFLib
 
         Public Property OcxState As System.Windows.Forms.AxHost.State
 
+        Public Sub New()
+            TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        End Sub
+
         Public Property src As String
             Get
                 Return Text

@@ -111,6 +111,7 @@ Public Class Form1
         gp.AddArc(New Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
         gp.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
         gp.AddArc(New Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
+        ' Closed, as Mono gives an open outline an empty region.
         gp.CloseFigure()
         btn.Region = New Region(gp)
     End Sub

@@ -67,17 +67,8 @@ Public Class Buchungbearbeiten
     ''' <summary>
     ''' Updates the picked booking and lists the bookings again with their new amounts.
     ''' </summary>
-    Protected Overrides Sub speichern()
-        Dim cmd As New OleDbCommand("UPDATE offene_Buchungen SET Anreise=?, Abreise=?, ZimmerID=?, Naechte=?, Vorname=?, Nachname=?, Personen=?, Zimmerpreis=?, EZ_Zuschlag=?, Haustier=?, Sonstpreis=?, Preisexkl=?, Preisinkl=?, Strasse=?, HausNr=?, PLZ=?, Ort=?, Email=?, Tel=?, Plattform=?, Vorgangsnummer=? WHERE ID=?", myConnection)
-        myConnection.Open()
-        Try
-            If Not buchungswerte(cmd) Then Exit Sub
-            cmd.Parameters.AddWithValue("?", buchungID)
-            cmd.ExecuteNonQuery()
-        Finally
-            myConnection.Close()
-        End Try
-        liste()
+    Protected Overrides Sub savebtn_Click(sender As Object, e As EventArgs)
+        If speichern(New OleDbCommand("UPDATE offene_Buchungen SET Anreise=?, Abreise=?, ZimmerID=?, Naechte=?, Vorname=?, Nachname=?, Personen=?, Zimmerpreis=?, EZ_Zuschlag=?, Haustier=?, Sonstpreis=?, Preisexkl=?, Preisinkl=?, Strasse=?, HausNr=?, PLZ=?, Ort=?, Email=?, Tel=?, Plattform=?, Vorgangsnummer=? WHERE ID=?", myConnection), buchungID) Then liste()
     End Sub
 End Class
 End Namespace

@@ -54,6 +54,7 @@ Public Class Einzelrechnung
         shape.AddArc(New Drawing.Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
         shape.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
         shape.AddArc(New Drawing.Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
+        ' Closed, as Mono gives an open outline an empty region.
         shape.CloseFigure()
         btn.Region = New Region(shape)
     End Sub

@@ -96,23 +96,26 @@ Public Class Reservierung_hinzufuegen
     End Function
 
     ''' <summary>
-    ''' Stores the booking as not yet invoiced and closes the form.
+    ''' Adds the booking's values and then letzterWert to cmd and runs it; False when the input was
+    ''' refused.
     ''' </summary>
-    Protected Overridable Sub speichern()
-        Dim cmd As New OleDbCommand("INSERT INTO offene_Buchungen (Anreise, Abreise, ZimmerID, Naechte, Vorname, Nachname, Personen, Zimmerpreis, EZ_Zuschlag, Haustier, Sonstpreis, Preisexkl, Preisinkl, Strasse, HausNr, PLZ, Ort, Email, Tel, Plattform, Vorgangsnummer, Rechnung) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", myConnection)
+    Protected Function speichern(cmd As OleDbCommand, letzterWert As Object) As Boolean
         myConnection.Open()
         Try
-            If Not buchungswerte(cmd) Then Exit Sub
-            cmd.Parameters.AddWithValue("?", False)
+            If Not buchungswerte(cmd) Then Return False
+            cmd.Parameters.AddWithValue("?", letzterWert)
             cmd.ExecuteNonQuery()
+            Return True
         Finally
             myConnection.Close()
         End Try
-        Close()
-    End Sub
+    End Function
 
-    Private Sub savebtn_Click(sender As Object, e As EventArgs) Handles savebtn.Click
-        speichern()
+    ''' <summary>
+    ''' Stores the booking as not yet invoiced and closes the form.
+    ''' </summary>
+    Protected Overridable Sub savebtn_Click(sender As Object, e As EventArgs) Handles savebtn.Click
+        If speichern(New OleDbCommand("INSERT INTO offene_Buchungen (Anreise, Abreise, ZimmerID, Naechte, Vorname, Nachname, Personen, Zimmerpreis, EZ_Zuschlag, Haustier, Sonstpreis, Preisexkl, Preisinkl, Strasse, HausNr, PLZ, Ort, Email, Tel, Plattform, Vorgangsnummer, Rechnung) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", myConnection), False) Then Close()
     End Sub
 
     Private Sub backbtn_Click(sender As Object, e As EventArgs) Handles backbtn.Click

@@ -101,6 +101,7 @@ Public Class Sammelrechnung
         roundButton.AddArc(New Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
         roundButton.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
         roundButton.AddArc(New Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
+        ' Closed, as Mono gives an open outline an empty region.
         roundButton.CloseFigure()
         btn.Region = New Region(roundButton)
     End Sub
