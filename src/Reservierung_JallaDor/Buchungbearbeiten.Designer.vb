@@ -49,7 +49,7 @@ Partial Class Buchungbearbeiten
         '
         'Buchungbearbeiten
         '
-        Me.ClientSize = New System.Drawing.Size(704, 648)
+        Me.AutoSize = True
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.datumdtp)
         Me.Controls.Add(Me.Label20)
