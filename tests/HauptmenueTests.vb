@@ -31,7 +31,7 @@ Public Class HauptmenueTests
         Dim texte = Dialoge(Sub() menue.Button2.PerformClick(),
             Sub(f)
                 Dim liste = DirectCast(f, Reservierung_JallaDor.Buchungsliste)
-                liste.DateTimePicker1.Value = New Date(Today.Year, 12, 4)
+                liste.DateTimePicker1.Value = New Date(KalenderTests.Jahr, 12, 4)
                 gaeste.AddRange(liste.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(z) CStr(z.Cells("Vorname").Value)))
             End Sub)
         menue.Close()

@@ -21,11 +21,16 @@ Public Class KalenderTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The bookings lie in next year, so that a year lost on the way shows.
+    ''' </summary>
+    Public Shared ReadOnly Jahr As Integer = Today.Year + 1
+
     Shared Sub ZweiBuchungen()
         Ausfuehren("INSERT INTO offene_Buchungen (Anreise, Abreise, ZimmerID, Naechte, Vorname, Nachname, Personen, Preisinkl, Plattform, Rechnung) VALUES
-                    ('" & Today.Year & "-12-01 00:00:00', '" & Today.Year & "-12-04 00:00:00', 3, 3, 'Anna', 'Berger', 1, 185, 'Booking', 0),
-                    ('" & Today.Year & "-12-02 00:00:00', '" & Today.Year & "-12-05 00:00:00', 5, 3, 'Karl', 'Huber', 2, 240, 'Booking', 0),
-                    ('" & Today.Year & "-11-20 00:00:00', '" & Today.Year & "-11-22 00:00:00', 3, 2, 'Eva', 'Maier', 2, 160, 'Booking', 0)")
+                    ('" & Jahr & "-12-01 00:00:00', '" & Jahr & "-12-04 00:00:00', 3, 3, 'Anna', 'Berger', 1, 185, 'Booking', 0),
+                    ('" & Jahr & "-12-02 00:00:00', '" & Jahr & "-12-05 00:00:00', 5, 3, 'Karl', 'Huber', 2, 240, 'Booking', 0),
+                    ('" & Jahr & "-11-20 00:00:00', '" & Jahr & "-11-22 00:00:00', 3, 2, 'Eva', 'Maier', 2, 160, 'Booking', 0)")
     End Sub
 
     <Fact>
@@ -65,12 +70,12 @@ Public Class KalenderTests
         ZweiBuchungen()
         Dim kalender = KalenderOeffnen()
         Try
-            kalender.MonthCalendar1.SetDate(New Date(Today.Year, 12, 2))
+            kalender.MonthCalendar1.SetDate(New Date(Jahr, 12, 2))
             kalender.Drei.PerformClick()
             Dim bearbeiten = Application.OpenForms.OfType(Of Buchungbearbeiten)().Single()
             Assert.False(kalender.Visible)
             Assert.Equal("Drei", bearbeiten.zimmerart)
-            Assert.Equal(New Date(Today.Year, 12, 2), bearbeiten.datumdtp.Value.Date)
+            Assert.Equal(New Date(Jahr, 12, 2), bearbeiten.datumdtp.Value.Date)
             Dim liste As DataTable = bearbeiten.DataGridView1.DataSource
             Assert.Equal({"Anna"}, liste.Rows.Cast(Of DataRow)().Select(Function(z) z("Vorname")))
         Finally
@@ -84,7 +89,7 @@ Public Class KalenderTests
         ZweiBuchungen()
         Dim kalender = KalenderOeffnen()
         Try
-            kalender.MonthCalendar1.SetDate(New Date(Today.Year, 12, 2))
+            kalender.MonthCalendar1.SetDate(New Date(Jahr, 12, 2))
             Dim rechtsklick = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             rechtsklick.Invoke(kalender.MonthCalendar1, {New MouseEventArgs(MouseButtons.Right, 1, 40, 80, 0)})
             Assert.Equal("Buchungsliste anzeigen", kalender.ContextMenu.MenuItems(0).Text)

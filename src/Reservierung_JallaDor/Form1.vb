@@ -95,9 +95,7 @@ Public Class Form1
         Buchungbearbeiten.tag2 = tag2
         Buchungbearbeiten.monatnummer1 = monatnummer1
         Buchungbearbeiten.monatnummer2 = monatnummer2
-        ' Jahr holds the year of the last right-clicked calendar date, and 0 before any
-        ' right-click.
-        Buchungbearbeiten.Jahr = Jahr
+        Buchungbearbeiten.Jahr = MonthCalendar1.SelectionStart.Year
         Buchungbearbeiten.Show()
         Me.Hide()
     End Sub
