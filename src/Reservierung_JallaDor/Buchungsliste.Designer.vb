@@ -46,6 +46,7 @@ Partial Class Buchungsliste
         '
         Me.DateTimePicker1.CustomFormat = "dddd dd.MM.yyyy"
         Me.DateTimePicker1.Font = New System.Drawing.Font("Segoe UI", 20.25!)
+        Me.DateTimePicker1.CalendarFont = New System.Drawing.Font("Segoe UI", 10.5!)
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePicker1.Location = New System.Drawing.Point(12, 176)
         Me.DateTimePicker1.Name = "DateTimePicker1"
