@@ -78,6 +78,24 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Sub Updatesuche_dreimalMitDownload_antwortetJedesMal()
+        Dim server = UpdateTests.Server("1.0.2")
+        Dim meldungen As New List(Of String)
+        Dim texte = Dialoge(Sub()
+                                For i = 1 To 3
+                                    Dim suche As New update
+                                    suche.updates()
+                                    meldungen.Add(suche.Label5.Text)
+                                    suche.dwlByLink(Global.My.MySettings.Default.updateurl.Replace("version.txt", "Update.exe"), Path.GetTempFileName())
+                                Next
+                            End Sub)
+        server.Stop()
+
+        Assert.Empty(texte)
+        Assert.Equal(Enumerable.Repeat("Ein Update steht zur Verfügung!", 3), meldungen)
+    End Sub
+
+    <Fact>
     Sub Updatesuche_ohneServer_meldetFehler133()
         Global.My.MySettings.Default.updateurl = "http://127.0.0.1:" & FreierPort() & "/version.txt"
         Dim suche As New update

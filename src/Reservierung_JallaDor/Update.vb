@@ -63,6 +63,7 @@ Public Class update
             Dim objHttpResponse As HttpWebResponse = objHttpRequest.GetResponse()
             Dim objReader As New StreamReader(objHttpResponse.GetResponseStream())
             Dim information As String = objReader.ReadToEnd()
+            objHttpResponse.Close()
             Dim teil() As String = Split(information, vbNewLine)
             link = teil(1)
             Label3.Visible = True
@@ -146,6 +147,7 @@ Public Class update
             Next
             fstr.Flush()
             fstr.Close()
+            myRes.Close()
         Catch ex As Exception
             MsgBox("Fehler 134 " & vbNewLine & Err.Description, vbCritical)
             fehl = True
