@@ -4,7 +4,7 @@ Namespace Reservierung_JallaDor
 ''' <summary>
 ''' Lists the bookings on a date, fills the fields of Reservierung_hinzufuegen from the picked row
 ''' and stores the changes with the amounts recomputed. Opened from the calendar, the date is the
-''' picked day of Jahr (this year while Jahr is 0) and only the clicked room's bookings are listed.
+''' picked day and only the clicked room's bookings are listed.
 ''' </summary>
 Public Class Buchungbearbeiten
     Public zimmerart As String
@@ -12,7 +12,7 @@ Public Class Buchungbearbeiten
     Dim buchungID As Integer
 
     Private Sub Buchungbearbeiten_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If zimmerart <> "" Then datumdtp.Value = New Date(If(Jahr = 0, Today.Year, Jahr), monatnummer1, tag1)
+        If zimmerart <> "" Then datumdtp.Value = New Date(Jahr, monatnummer1, tag1)
         liste()
     End Sub
 
