@@ -8,6 +8,10 @@ Public Class HauptmenueTests
         Dim texte = Dialoge(Sub() menue.Show())
         Assert.Empty(texte)
         Assert.Equal(Color.DarkBlue, menue.Button1.BackColor)
+        ' A resize lays the buttons out again and leaves the window where the user put it.
+        menue.Location = New Point(100, 300)
+        menue.Width += 40
+        Assert.Equal(300, menue.Top)
         menue.Close()
     End Sub
 

@@ -11,6 +11,7 @@ Public Class Form1
         Dim rectangle As New Rectangle(0, 0, Width, Height)
         Dim brush As New Drawing2D.LinearGradientBrush(rectangle, Color.White, Color.Aquamarine, Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(brush, rectangle)
+        brush.Dispose()
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -58,7 +59,6 @@ Public Class Form1
 
                 If ctl.Text = "Reservierung eintragen" Or ctl.Text = "Buchungsliste: Zeitraum" Then
                     ctl.Top = Label1.Top + Label1.Height + space_y + space_y
-                    Me.Top = ctl.Top
                 End If
 
 
@@ -109,16 +109,18 @@ Public Class Form1
         gp.AddArc(New Rectangle(btn.Width - btn.Height, 0, btn.Height, btn.Height), -90, 90)
         gp.AddLine(btn.Width, 20, btn.Width, btn.Height - 10)
         gp.AddArc(New Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
-        gp.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
+        gp.AddLine(btn.Width - 10, btn.Height, 20, btn.Height)
         gp.AddArc(New Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
         ' Closed, as Mono gives an open outline an empty region.
         gp.CloseFigure()
         btn.Region = New Region(gp)
+        gp.Dispose()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim rh As New Reservierung_hinzufuegen
         rh.ShowDialog()
+        rh.Dispose()
     End Sub
 
 
@@ -133,6 +135,7 @@ Public Class Form1
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim b As New Buchungsliste
         b.ShowDialog()
+        b.Dispose()
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
@@ -142,6 +145,7 @@ Public Class Form1
     Private Sub EinstellungenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EinstellungenToolStripMenuItem1.Click
         Dim einstellungen As New Einstellungen
         einstellungen.ShowDialog()
+        einstellungen.Dispose()
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
@@ -152,6 +156,7 @@ Public Class Form1
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Dim bb As New Buchungbearbeiten
         bb.ShowDialog()
+        bb.Dispose()
     End Sub
 
     ''' <summary>
@@ -164,11 +169,13 @@ Public Class Form1
     Private Sub NachUpdatesSuchenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NachUpdatesSuchenToolStripMenuItem1.Click
         Dim app As New update
         app.ShowDialog()
+        app.Dispose()
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Dim einzel As New Einzelrechnung
         einzel.ShowDialog()
+        einzel.Dispose()
     End Sub
 
     Private Sub Form1_Closing(sender As Object, e As ComponentModel.CancelEventArgs) Handles MyBase.Closing
