@@ -26,6 +26,7 @@ Public Class Buchungsliste
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim b As LinearGradientBrush = New LinearGradientBrush(rect, Color.White, Color.Aquamarine, LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(b, rect)
+        b.Dispose()
     End Sub
     Private Sub Buchungsliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         myConnection = New OleDbConnection(connectionString)

@@ -15,6 +15,7 @@ Public Class Einzelrechnung
         Dim rec As New Rectangle(0, 0, Width, Height)
         Dim linearbrush As New LinearGradientBrush(rec, Color.White, Color.Aquamarine, LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(linearbrush, rec)
+        linearbrush.Dispose()
     End Sub
 
     Private Sub Einzelrechnung_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -52,11 +53,12 @@ Public Class Einzelrechnung
         shape.AddArc(New Drawing.Rectangle(btn.Width - btn.Height, 0, btn.Height, btn.Height), -90, 90)
         shape.AddLine(btn.Width, 20, btn.Width, btn.Height - 10)
         shape.AddArc(New Drawing.Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
-        shape.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
+        shape.AddLine(btn.Width - 10, btn.Height, 20, btn.Height)
         shape.AddArc(New Drawing.Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
         ' Closed, as Mono gives an open outline an empty region.
         shape.CloseFigure()
         btn.Region = New Region(shape)
+        shape.Dispose()
     End Sub
 
     Private Sub DateTimePicker1_ValueChanged(sender As Object, e As EventArgs) Handles DateTimePicker1.ValueChanged

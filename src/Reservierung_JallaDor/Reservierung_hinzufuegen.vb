@@ -15,6 +15,7 @@ Public Class Reservierung_hinzufuegen
         Dim rec As New Rectangle(0, 0, Width, Height)
         Dim linearbrush As New LinearGradientBrush(rec, Color.White, Color.Aquamarine, LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(linearbrush, rec)
+        linearbrush.Dispose()
     End Sub
 
     Private Sub Reservierung_hinzufuegen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
