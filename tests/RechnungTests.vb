@@ -55,8 +55,9 @@ Public Class RechnungTests
         Assert.Equal({datei.Replace("/", "\")}, ansicht.Select(Function(t) t.Replace("/", "\")))
         Assert.Equal({"Anna"}, verrechnet)
         Dim text = PdfText(datei)
-        Assert.Contains("Anna", text)
-        Assert.Contains("Berger", text)
+        Assert.Contains("Anna Berger", text)
+        Assert.Contains("Seeweg 4", text)
+        Assert.Contains("5020 Salzburg", text)
         Assert.Contains("177,5 €", text)
         Assert.Contains("Umsatzsteuer 10%", text)
         Assert.Contains("17,75 €", text)
@@ -95,11 +96,13 @@ Public Class RechnungTests
                 If TypeOf f IsNot Sammelrechnung Then Exit Sub
                 Dim sammel = DirectCast(f, Sammelrechnung)
                 sammel.plattformcmbox.SelectedItem = "Booking"
-                sammel.monatcmbox.Text = "Dezember"
+                sammel.monatcmbox.Text = "November"
                 sammel.jahrcmbox.Text = "2026"
                 sammel.suchbtn.PerformClick()
-                gaeste.AddRange(sammel.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(z) CStr(z.Cells("Vorname").Value)))
+                ' The month is changed after the search: the invoice follows the month picked.
+                sammel.monatcmbox.Text = "Dezember"
                 sammel.createbtn.PerformClick()
+                gaeste.AddRange(sammel.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(z) CStr(z.Cells("Vorname").Value)))
             End Sub)
         menue.Close()
 
@@ -115,6 +118,25 @@ Public Class RechnungTests
         Assert.Contains("315,00 €", text)
         Assert.Contains("31,50 €", text)
         Assert.Contains("346,50 €", text)
+    End Sub
+
+    <Fact>
+    Sub Sammelrechnung_aufEinemEnglischenSystem_suchtDenMonat()
+        Buchungen()
+        Dim kultur = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim sammel As New Sammelrechnung
+        Try
+            sammel.Show()
+            sammel.plattformcmbox.SelectedItem = "Booking"
+            sammel.monatcmbox.SelectedIndex = 11
+            sammel.jahrcmbox.Text = "2026"
+            sammel.suchbtn.PerformClick()
+            Assert.Equal(1, sammel.DataGridView1.RowCount)
+        Finally
+            sammel.Close()
+            Threading.Thread.CurrentThread.CurrentCulture = kultur
+        End Try
     End Sub
 
     <Fact>

@@ -209,9 +209,9 @@ Public Class pdfcreate
             ustdirect.ShowTextAligned(0, "Fälligkeitsdatum:   " & Today.AddDays(zahlungsfrist), absatzrechts, tabyace - 118, 0)
 
             ustdirect.ShowTextAligned(0, "Rechnung an:", absatzlinks, tabyace, 0)
-            ustdirect.ShowTextAligned(0, vornamerech & vbNewLine & nachnamerech, absatzlinks, tabyace - 14, 0)
-            ustdirect.ShowTextAligned(0, strassereich & vbNewLine & hausnrrech, absatzlinks, tabyace - 28, 0)
-            ustdirect.ShowTextAligned(0, plzrech & vbNewLine & ortrech, absatzlinks, tabyace - 42, 0)
+            ustdirect.ShowTextAligned(0, vornamerech & " " & nachnamerech, absatzlinks, tabyace - 14, 0)
+            ustdirect.ShowTextAligned(0, strassereich & " " & hausnrrech, absatzlinks, tabyace - 28, 0)
+            ustdirect.ShowTextAligned(0, plzrech & " " & ortrech, absatzlinks, tabyace - 42, 0)
             ustdirect.ShowTextAligned(0, emailrech, absatzlinks, tabyace - 66, 0)
             ustdirect.ShowTextAligned(0, telrech, absatzlinks, tabyace - 80, 0)
             '--------------------------------

@@ -29,6 +29,7 @@ Public Class Sammelrechnung
         Dim gFormGradientBrush As New LinearGradientBrush(rect, Color.White, Color.Aquamarine, LinearGradientMode.ForwardDiagonal)
 
         e.Graphics.FillRectangle(gFormGradientBrush, rect)
+        gFormGradientBrush.Dispose()
     End Sub
 
 
@@ -52,7 +53,7 @@ Public Class Sammelrechnung
 
         Dim monat As Integer
         For monat = 1 To 12
-            monatcmbox.Items.Add(MonthName(monat))
+            monatcmbox.Items.Add(New Globalization.CultureInfo("de-AT").DateTimeFormat.GetMonthName(monat))
         Next
 
         ' Only the previous, current and next year can be picked.
@@ -63,7 +64,7 @@ Public Class Sammelrechnung
         ' DateAdd rolls back across the year boundary. In January 2025 this preselects December
         ' and 2024, which the year list always contains.
         Dim vormonat As DateTime = DateAdd(DateInterval.Month, -1, Now)
-        monatcmbox.Text = MonthName(Month(vormonat))
+        monatcmbox.Text = New Globalization.CultureInfo("de-AT").DateTimeFormat.GetMonthName(Month(vormonat))
         jahrcmbox.Text = Year(vormonat)
     End Sub
 
@@ -99,11 +100,12 @@ Public Class Sammelrechnung
         roundButton.AddArc(New Rectangle(btn.Width - btn.Height, 0, btn.Height, btn.Height), -90, 90)
         roundButton.AddLine(btn.Width, 20, btn.Width, btn.Height - 10)
         roundButton.AddArc(New Rectangle(btn.Width - btn.Height, btn.Height - btn.Height, btn.Height, btn.Height), 0, 90)
-        roundButton.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
+        roundButton.AddLine(btn.Width - 10, btn.Height, 20, btn.Height)
         roundButton.AddArc(New Rectangle(0, btn.Height - btn.Height, btn.Height, btn.Height), 90, 90)
         ' Closed, as Mono gives an open outline an empty region.
         roundButton.CloseFigure()
         btn.Region = New Region(roundButton)
+        roundButton.Dispose()
     End Sub
 
     'Suchbutton wird geklickt 
@@ -179,8 +181,10 @@ Public Class Sammelrechnung
     End Sub
 
     Private Sub createbtn_Click(sender As Object, e As EventArgs) Handles createbtn.Click
-        ' RowCount counts only data rows because AllowUserToAddRows is False. With no rows, or
-        ' before any search, the array gets no rows, the loop does nothing and eintraege is 0.
+        ' The search runs again, so the rows match the platform, month and year picked now.
+        Button1_Click(sender, e)
+        ' RowCount counts only data rows because AllowUserToAddRows is False. With no rows, the
+        ' array gets no rows, the loop does nothing and eintraege is 0.
         ReDim sammelrechnung1(DataGridView1.RowCount - 1, 10)
         For i = 0 To DataGridView1.RowCount - 1
             ' Column 0 (ID) is skipped, so array column j holds grid cell j+1. Cells are read by
