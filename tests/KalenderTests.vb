@@ -50,15 +50,17 @@ Public Class KalenderTests
     End Sub
 
     <Fact>
-    Sub Datumswahl_auchAmErstenEinesMonats_kehrtZurueck()
+    Sub Datumswahl_zeigtDieBelegtenZimmer_auchAmErstenEinesMonats()
         NeueDatenbank()
         Ausfuehren("INSERT INTO reservierung (Datum, Storniert) VALUES ('Drei.12.2026,5.12.2026', 'nein'), ('Eins.11.2026,30.11.2026', 'ja')")
         Dim kalender = KalenderOeffnen()
         Try
             kalender.MonthCalendar1.SetDate(#12/5/2026#)
+            Assert.NotEqual(kalender.Eins.BackColor, kalender.Drei.BackColor)
             kalender.MonthCalendar1.SetDate(#12/1/2026#)
             Assert.Equal(#12/1/2026#, kalender.MonthCalendar1.SelectionStart)
             Assert.True(kalender.Drei.Enabled)
+            Assert.Equal(kalender.Eins.BackColor, kalender.Drei.BackColor)
         Finally
             Aufraeumen()
         End Try
@@ -89,9 +91,13 @@ Public Class KalenderTests
         ZweiBuchungen()
         Dim kalender = KalenderOeffnen()
         Try
-            kalender.MonthCalendar1.SetDate(New Date(Jahr, 12, 2))
+            kalender.MonthCalendar1.SetDate(New Date(Jahr, 12, 20))
+            ' The right click lands on the 2nd, not on the selected 20th.
+            Dim tag = (From x In Enumerable.Range(0, kalender.MonthCalendar1.Width) From y In Enumerable.Range(0, kalender.MonthCalendar1.Height)
+                       Let treffer = kalender.MonthCalendar1.HitTest(x, y)
+                       Where treffer.HitArea = MonthCalendar.HitArea.Date AndAlso treffer.Time = New Date(Jahr, 12, 2)).First().treffer.Point
             Dim rechtsklick = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            rechtsklick.Invoke(kalender.MonthCalendar1, {New MouseEventArgs(MouseButtons.Right, 1, 40, 80, 0)})
+            rechtsklick.Invoke(kalender.MonthCalendar1, {New MouseEventArgs(MouseButtons.Right, 1, tag.X, tag.Y, 0)})
             Assert.Equal("Buchungsliste anzeigen", kalender.ContextMenu.MenuItems(0).Text)
             kalender.ContextMenu.MenuItems(0).PerformClick()
             Dim liste = Application.OpenForms.OfType(Of Buchungsliste)().Single()
@@ -99,6 +105,20 @@ Public Class KalenderTests
             Assert.False(kalender.Visible)
             Dim zeilen As DataTable = liste.DataGridView1.DataSource
             Assert.Equal({"Anna", "Karl"}, zeilen.Rows.Cast(Of DataRow)().Select(Function(z) z("Vorname")))
+        Finally
+            Aufraeumen()
+        End Try
+    End Sub
+
+    <Fact>
+    Sub Kalender_ohneDatenbank_fragtNachDerDatei()
+        Dim pfad = NeueDatenbank()
+        Dim menue As New IxdeRen.Form1
+        menue.Show()
+        Global.My.MySettings.Default.datenbank = pfad & ".fehlt"
+        Try
+            menue.Button5.PerformClick()
+            Assert.True(Application.OpenForms.OfType(Of KeineDatenbankform)().Single().Visible)
         Finally
             Aufraeumen()
         End Try

@@ -11,9 +11,10 @@ Public Class Form1
         Try
             verbindungsaufbau()
         Catch ex As Exception
-            ' If the connection fails, the fallback form is shown and this one hidden.
+            ' If the connection fails, the fallback form is shown, this one hidden and loading stops.
             KeineDatenbankform.Show()
             Me.Hide()
+            Exit Sub
         End Try
         zimmerbeschriftung()
         beschriftung()
@@ -183,6 +184,7 @@ Public Class Form1
                                 monatnummer = MonthCalendar1.SelectionStart.AddMonths(-1).Month
                                 jahr = MonthCalendar1.SelectionStart.AddMonths(-1).Year
                                 switchMonat = -1
+                                readerReservierung.Close()
                                 loadKalender()
                                 MonthCalendar1_DateChanged(sender, e)
                                 switchMonat = 1
@@ -199,6 +201,7 @@ Public Class Form1
                         Else
                             If zimmer = feld.Item("name") & "." & monatnummer.ToString & "." & jahr.ToString Then
                                 bytZVorhanden = 1
+                                Controls(feld.Item("name")).BackColor = farbebelegtesfeld
                                 Exit For
                             Else
                                 bytZVorhanden = 0
@@ -213,14 +216,14 @@ Public Class Form1
         readerReservierung.Close()
     End Sub
 
-    Dim jahr As Integer
+    Dim jahr As Integer, monat As Integer, datumszahl As Integer
     Private Sub MonthCalendar1_MouseDown(sender As Object, e As MouseEventArgs) Handles MonthCalendar1.MouseDown
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim ergebnis1 = MonthCalendar1.HitTest(e.Location)
-            Dim datumszahl As String = ergebnis1.Time.Day
+            datumszahl = ergebnis1.Time.Day
             jahr = ergebnis1.Time.Year
-            Dim monat As String = ergebnis1.Time.Month
+            monat = ergebnis1.Time.Month
 
             Dim kontextmenu As New ContextMenu
             kontextmenu.MenuItems.Add("Buchungsliste anzeigen", AddressOf Datumklick)
@@ -231,8 +234,8 @@ Public Class Form1
     End Sub
 
     Private Sub Datumklick()
-        ' The list gets the selected date, while its year comes from the right-clicked date.
-        Buchungsliste.Datum = MonthCalendar1.SelectionStart
+        ' The list gets the right-clicked date.
+        Buchungsliste.Datum = New Date(jahr, monat, datumszahl)
         Buchungsliste.Datumsetzen()
         Buchungsliste.Jahr = jahr
         Buchungsliste.Show()

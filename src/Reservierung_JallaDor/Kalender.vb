@@ -14,6 +14,7 @@ Partial Class Form1
     ''' </summary>
     Friend Shared ReadOnly zimmerknoepfe() As String = {"Eins", "Zwei", "Drei", "Vier", "Funf", "Sechs", "Sieben", "Acht", "Neun", "Zehn", "Elf", "Zwölf", "DreizehnEins", "DreizehnZwei"}
     Dim farbefreiesfeld As Color = Color.LightGreen
+    Dim farbebelegtesfeld As Color = Color.Red
     Dim farbeheute As Color = Color.DarkBlue
 
     ''' <summary>
