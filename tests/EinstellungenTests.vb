@@ -48,6 +48,19 @@ Public Class EinstellungenTests
     End Sub
 
     <Fact>
+    Sub Laden_ohneDatenbank_meldetDenFehlerUndOeffnet()
+        Dim pfad = NeueDatenbank() & ".fehlt"
+        Global.My.MySettings.Default.datenbank = pfad
+        Dim einstellungen As New Einstellungen
+        Dim texte = Dialoge(Sub() einstellungen.Show())
+
+        Assert.StartsWith("Error occured!!", texte.First())
+        Assert.True(einstellungen.Visible)
+        Assert.Equal(pfad, einstellungen.datenbanktxb.Text)
+        einstellungen.Close()
+    End Sub
+
+    <Fact>
     Sub MeineDatenSpeichern_schreibtEinstellungenUndDatenbank()
         NeueDatenbank()
         Dim einstellungen = Oeffnen()

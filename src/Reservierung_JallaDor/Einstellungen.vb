@@ -18,6 +18,7 @@ Public Class Einstellungen
         Dim gradientRectangle As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim backgroundGradient As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(gradientRectangle, Color.White, Color.Aquamarine, System.Drawing.Drawing2D.LinearGradientMode.ForwardDiagonal)
         e.Graphics.FillRectangle(backgroundGradient, gradientRectangle)
+        backgroundGradient.Dispose()
     End Sub
 
     Private Sub Einstellungen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -52,7 +53,7 @@ Public Class Einstellungen
             MsgBox("Error occured!!   " & ex.Message)
         End Try
 
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
 
         Try
@@ -73,7 +74,7 @@ Public Class Einstellungen
         Catch
             MsgBox("Error occured")
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
 
         ' listefuellen replaces myConnection with a new one built from the current setting.
@@ -82,10 +83,10 @@ Public Class Einstellungen
         zimmerinfo()
 
         Try
-            ' The image keeps the file open while it is in use (read through File, which takes
+            ' The image is read into memory, so the file stays free (read through File, which takes
             ' the backslash path on every system). The catch leaves the box empty when the file
             ' can't be loaded.
-            PictureBox1.Image = Image.FromStream(File.OpenRead(My.Settings.Bild))
+            PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(My.Settings.Bild)))
         Catch
             ' hier muss nichts stehen Keine Datei vorhanden oder Programmordner beschädigt
         End Try
@@ -151,11 +152,11 @@ Public Class Einstellungen
 
         Catch ex As Exception
             MsgBox(ex.ToString)
-            dataReader.Close()
+            dataReader?.Close()
             myConnection.Close()
             Exit Sub
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
     End Sub
 
@@ -183,7 +184,7 @@ Public Class Einstellungen
         Catch
             MsgBox("Error occured")
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
         listefuellen()
         ' Hides the edit group after the list has been reloaded.
@@ -217,7 +218,7 @@ Public Class Einstellungen
         Catch
             MsgBox("Error occured")
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
 
     End Sub
@@ -251,7 +252,7 @@ Public Class Einstellungen
         Catch
             MsgBox("Error occured")
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
         ' Reloading the list drops the current selection.
         listefuellen()
@@ -292,7 +293,7 @@ Public Class Einstellungen
     Private Sub dbsuchbtn_Click(sender As Object, e As EventArgs) Handles dbsuchbtn.Click
         'Datenbank suchen
         OpenFileDialog2.Filter = "Datenbank .accdb|*.accdb"
-        OpenFileDialog2.ShowDialog()
+        If OpenFileDialog2.ShowDialog() <> DialogResult.OK Then Exit Sub
         datenbanktxb.Text = OpenFileDialog2.FileName
     End Sub
 
@@ -321,7 +322,7 @@ Public Class Einstellungen
         Catch
             MsgBox("Error occured")
         End Try
-        dataReader.Close()
+        dataReader?.Close()
 
         Try
             ' Runs even when the delete failed.
@@ -368,7 +369,7 @@ Public Class Einstellungen
         ' Stores the copy's path, so the logo no longer depends on the file the user picked.
         My.Settings.Bild = Path.GetDirectoryName(Application.ExecutablePath) & "\Picture" & Path.GetFileName(OpenFileDialog1.FileName)
         My.Settings.Save()
-        PictureBox1.Image = Image.FromStream(File.OpenRead(My.Settings.Bild))
+        PictureBox1.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(My.Settings.Bild)))
     End Sub
 #End Region
 
@@ -400,11 +401,12 @@ Public Class Einstellungen
                 reihe = reihe + 1
             Loop
         Catch ex As Exception
-            dataReader.Close()
+            MsgBox("Error occured")
+            dataReader?.Close()
             myConnection.Close()
             Exit Sub
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
     End Sub
 
@@ -435,11 +437,11 @@ Public Class Einstellungen
 
         Catch ex As Exception
             MsgBox(ex.ToString)
-            dataReader.Close()
+            dataReader?.Close()
             myConnection.Close()
             Exit Sub
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
     End Sub
 
@@ -458,11 +460,11 @@ Public Class Einstellungen
 
         Catch ex As Exception
             MsgBox(ex.ToString)
-            dataReader.Close()
+            dataReader?.Close()
             myConnection.Close()
             Exit Sub
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
 
         Try
@@ -475,11 +477,11 @@ Public Class Einstellungen
                 umsatzsteuertxtb.Text = Format(CDbl(dataReader("Umsatzsteuer")), "0.00")
             End While
         Catch ex As Exception
-            dataReader.Close()
+            dataReader?.Close()
             myConnection.Close()
             Exit Sub
         End Try
-        dataReader.Close()
+        dataReader?.Close()
         myConnection.Close()
     End Sub
 
