@@ -15,8 +15,8 @@ Public Class UpdateTests
     End Function
 
     ''' <summary>
-    ''' Serves version.txt with the given newest version and its download on 127.0.0.1, and points
-    ''' the update address at it.
+    ''' Serves version.txt with the given newest version and its download (sent chunked, with no
+    ''' length) on 127.0.0.1, and points the update address at it.
     ''' </summary>
     Shared Function Server(version As String) As HttpListener
         Dim adresse = "http://127.0.0.1:" & FreierPort() & "/"
@@ -29,7 +29,7 @@ Public Class UpdateTests
                         Dim kontext = listener.EndGetContext(ergebnis)
                         listener.BeginGetContext(antworten, Nothing)
                         Dim inhalt = Text.Encoding.UTF8.GetBytes(If(kontext.Request.Url.AbsolutePath = "/version.txt", version & vbCrLf & adresse & "Update.exe" & vbCrLf, "neues Programm"))
-                        kontext.Response.ContentLength64 = inhalt.Length
+                        If kontext.Request.Url.AbsolutePath = "/version.txt" Then kontext.Response.ContentLength64 = inhalt.Length Else kontext.Response.SendChunked = True
                         kontext.Response.OutputStream.Write(inhalt, 0, inhalt.Length)
                         kontext.Response.Close()
                     End Sub

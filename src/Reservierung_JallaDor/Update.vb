@@ -139,12 +139,8 @@ Public Class update
             Dim myRes As WebResponse
             myRes = myReq.GetResponse()
             Dim myStream As Stream = myRes.GetResponseStream()
-            Dim binR As New BinaryReader(myStream)
             Dim fstr As New FileStream(myFile, FileMode.Create)
-            Dim i As Long
-            For i = 1 To myRes.ContentLength
-                fstr.WriteByte(binR.ReadByte())
-            Next
+            myStream.CopyTo(fstr)
             fstr.Flush()
             fstr.Close()
             myRes.Close()
