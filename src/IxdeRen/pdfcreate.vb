@@ -38,7 +38,7 @@ Public Class pdfcreate
         ' Nothing.
         cmd.Parameters.AddWithValue("@Plattform", If(rechnungplattform, ""))
         dataReader = cmd.ExecuteReader()
-        Dim anreiserech, abreiserech, naechterech, vornamerech, nachnamerech, personerech, preisrech, ezzuschlagrech, haustierrech, sonstpreisrech, rechpreisexkl, rechpreisinkl, strassereich, hausnrrech, plzrech, ortrech, emailrech, telrech, zahlungsfrist As String
+        Dim anreiserech, abreiserech, naechterech, vornamerech, nachnamerech, personerech, preisrech, ezzuschlagrech, haustierrech, sonstpreisrech, rechpreisexkl, rechpreisinkl, strasserech, hausnrrech, plzrech, ortrech, emailrech, telrech, zahlungsfrist As String
         ' If several rows match, the last one read wins.
         While dataReader.Read
             zahlungsfrist = dataReader("Zahlungsfrist")
@@ -77,7 +77,7 @@ Public Class pdfcreate
             sonstpreisrech = If(IsDBNull(dataReader("Sonstpreis")), "", dataReader("Sonstpreis"))
             rechpreisexkl = dataReader("Preisexkl")
             rechpreisinkl = dataReader("Preisinkl")
-            strassereich = If(IsDBNull(dataReader("Strasse")), "", dataReader("Strasse"))
+            strasserech = If(IsDBNull(dataReader("Strasse")), "", dataReader("Strasse"))
             hausnrrech = If(IsDBNull(dataReader("HausNr")), "", dataReader("HausNr"))
             plzrech = If(IsDBNull(dataReader("PLZ")), "", dataReader("PLZ"))
             ortrech = If(IsDBNull(dataReader("Ort")), "", dataReader("Ort"))
@@ -210,7 +210,7 @@ Public Class pdfcreate
 
             ustdirect.ShowTextAligned(0, "Rechnung an:", absatzlinks, tabyace, 0)
             ustdirect.ShowTextAligned(0, vornamerech & " " & nachnamerech, absatzlinks, tabyace - 14, 0)
-            ustdirect.ShowTextAligned(0, strassereich & " " & hausnrrech, absatzlinks, tabyace - 28, 0)
+            ustdirect.ShowTextAligned(0, strasserech & " " & hausnrrech, absatzlinks, tabyace - 28, 0)
             ustdirect.ShowTextAligned(0, plzrech & " " & ortrech, absatzlinks, tabyace - 42, 0)
             ustdirect.ShowTextAligned(0, emailrech, absatzlinks, tabyace - 66, 0)
             ustdirect.ShowTextAligned(0, telrech, absatzlinks, tabyace - 80, 0)

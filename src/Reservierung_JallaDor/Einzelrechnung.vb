@@ -27,8 +27,6 @@ Public Class Einzelrechnung
         Reservierung_hinzufuegen.hintergrund1 = Color.Red
         Reservierung_hinzufuegen.hintergrund2 = Color.DarkBlue
 
-        Dim a = 12
-        Dim b = 22
         For Each ctrl As Control In Controls
             If TypeOf ctrl Is Button Then
                 ' Buttons are matched by caption, so changing the text "Zurück" changes its color.
@@ -104,7 +102,7 @@ Public Class Einzelrechnung
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles backbtn.Click
+    Private Sub backbtn_Click(sender As Object, e As EventArgs) Handles backbtn.Click
         Me.Close()
     End Sub
 

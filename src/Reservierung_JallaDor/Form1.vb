@@ -256,8 +256,8 @@ Public Class Form1
 
     Private Sub Form1_ResizeEnd(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         ' Berechnen der Skalierungsfaktoren
-        Dim scaleFactorX As Double = CDbl(Me.ClientSize.Width) / CDbl(defaultMonthCalendarSize.Width)
-        Dim scaleFactorY As Double = CDbl(Me.ClientSize.Height) / CDbl(defaultMonthCalendarSize.Height)
+        Dim scaleFactorX As Double = Me.ClientSize.Width / defaultMonthCalendarSize.Width
+        Dim scaleFactorY As Double = Me.ClientSize.Height / defaultMonthCalendarSize.Height
 
     End Sub
 End Class

@@ -72,9 +72,6 @@ Public Class Sammelrechnung
         ' This writes the colors into shared fields of Reservierung_hinzufuegen, not of this form.
         Reservierung_hinzufuegen.hintergrund1 = Color.Red
         Reservierung_hinzufuegen.hintergrund2 = Color.DarkBlue
-        Dim gradientVertical As Integer = 12
-        Dim gradientHorizontal As Integer = 22
-
         For Each btn As Control In Me.Controls
             If TypeOf btn Is Button Then
                 ' Button colors are chosen by caption. Only the "Zurück" button turns red, and
@@ -109,7 +106,7 @@ Public Class Sammelrechnung
     End Sub
 
     'Suchbutton wird geklickt 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles suchbtn.Click
+    Private Sub suchbtn_Click(sender As Object, e As EventArgs) Handles suchbtn.Click
         Dim query As String = "SELECT ID, Anreise, Abreise, Naechte, Vorname, Nachname, Personen, Zimmerpreis, EZ_Zuschlag,Haustier, Preisinkl,Vorgangsnummer 
                        FROM offene_Buchungen 
                        WHERE Plattform = ? 
@@ -163,8 +160,6 @@ Public Class Sammelrechnung
                 myConnection.Close()
             End If
         End Try
-        'Monat wird mittels ParseExact umgerechnet
-        Dim monat1 As DateTime = DateTime.ParseExact(monatcmbox.Text, "MMMM", New Globalization.CultureInfo("de-AT"))
     End Sub
 
     ''' <summary>
@@ -182,7 +177,7 @@ Public Class Sammelrechnung
 
     Private Sub createbtn_Click(sender As Object, e As EventArgs) Handles createbtn.Click
         ' The search runs again, so the rows match the platform, month and year picked now.
-        Button1_Click(sender, e)
+        suchbtn_Click(sender, e)
         ' RowCount counts only data rows because AllowUserToAddRows is False. With no rows, the
         ' array gets no rows, the loop does nothing and eintraege is 0.
         ReDim sammelrechnung1(DataGridView1.RowCount - 1, 10)

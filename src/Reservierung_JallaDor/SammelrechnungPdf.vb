@@ -138,7 +138,6 @@ Public Class SammelrechnungPdf
 
         Dim bfTimesBoldItalic As BaseFont = BaseFont.CreateFont("Times-BoldItalic", BaseFont.CP1252, BaseFont.EMBEDDED)
         Dim bftimes As BaseFont = BaseFont.CreateFont("Times-Roman", BaseFont.CP1252, BaseFont.EMBEDDED)
-        Dim bfarial As BaseFont = BaseFont.CreateFont(BaseFont.COURIER_BOLD, BaseFont.CP1252, BaseFont.EMBEDDED)
         p_logo.ScaleToFit(75.0F, 50.0F)
         ' This Document is never opened. It only supplies coordinates on A4 (595 x 842) with
         ' margins 30/10: Left 30, Right 565, Top 832, Bottom 10, so x = 60, xr = 360, y = 797.
