@@ -197,59 +197,59 @@ Public Class pdfcreate
             ' title is 70pt higher.
             tabyacelinks = 270
             ustdirect.SetFontAndSize(hbase, 12)
-            ustdirect.ShowTextAligned(0, My.Settings.name, absatzrechts, tabyace, 0)
-            ustdirect.ShowTextAligned(0, My.Settings.strasse, absatzrechts, tabyace - 14, 0)
-            ustdirect.ShowTextAligned(0, My.Settings.ort, absatzrechts, tabyace - 28, 0)
-            ustdirect.ShowTextAligned(0, "Österreich", absatzrechts, tabyace - 42, 0)
-            ustdirect.ShowTextAligned(0, "E-Mail: " & My.Settings.email, absatzrechts, tabyace - 66, 0)
-            ustdirect.ShowTextAligned(0, "Tel: " & My.Settings.tel, absatzrechts, tabyace - 80, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.name, absatzrechts, tabyace, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.strasse, absatzrechts, tabyace - 14, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.ort, absatzrechts, tabyace - 28, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Österreich", absatzrechts, tabyace - 42, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "E-Mail: " & My.Settings.email, absatzrechts, tabyace - 66, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Tel: " & My.Settings.tel, absatzrechts, tabyace - 80, 0)
 
 
-            ustdirect.ShowTextAligned(0, "Rechnungsdatum:   " & Today, absatzrechts, tabyace - 104, 0)
-            ustdirect.ShowTextAligned(0, "Fälligkeitsdatum:   " & Today.AddDays(zahlungsfrist), absatzrechts, tabyace - 118, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Rechnungsdatum:   " & Today, absatzrechts, tabyace - 104, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Fälligkeitsdatum:   " & Today.AddDays(zahlungsfrist), absatzrechts, tabyace - 118, 0)
 
-            ustdirect.ShowTextAligned(0, "Rechnung an:", absatzlinks, tabyace, 0)
-            ustdirect.ShowTextAligned(0, vornamerech & " " & nachnamerech, absatzlinks, tabyace - 14, 0)
-            ustdirect.ShowTextAligned(0, strasserech & " " & hausnrrech, absatzlinks, tabyace - 28, 0)
-            ustdirect.ShowTextAligned(0, plzrech & " " & ortrech, absatzlinks, tabyace - 42, 0)
-            ustdirect.ShowTextAligned(0, emailrech, absatzlinks, tabyace - 66, 0)
-            ustdirect.ShowTextAligned(0, telrech, absatzlinks, tabyace - 80, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Rechnung an:", absatzlinks, tabyace, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, vornamerech & " " & nachnamerech, absatzlinks, tabyace - 14, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, strasserech & " " & hausnrrech, absatzlinks, tabyace - 28, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, plzrech & " " & ortrech, absatzlinks, tabyace - 42, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, emailrech, absatzlinks, tabyace - 66, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, telrech, absatzlinks, tabyace - 80, 0)
             '--------------------------------
             ustdirect.SetFontAndSize(hbase, 9)
             ' These captions are stamped at fixed x offsets, not taken from the table. Changing
             ' the colspans in tabelle_rechnr means moving these offsets to match.
-            ustdirect.ShowTextAligned(0, "Anreise", absatzlinks - 5, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "Abreise", absatzlinks + 60, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "Nächte", absatzlinks + 115, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "Pers.", absatzlinks + 155, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "p.P./Nacht", absatzlinks + 185, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "EZ-Zuschlag.", absatzlinks + 240, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "Haustier", absatzlinks + 305, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "Sonstiges", absatzlinks + 370, doc.Top - tabyacelinks, 0)
-            ustdirect.ShowTextAligned(0, "Summe", absatzlinks + 475, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Anreise", absatzlinks - 5, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Abreise", absatzlinks + 60, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Nächte", absatzlinks + 115, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Pers.", absatzlinks + 155, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "p.P./Nacht", absatzlinks + 185, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "EZ-Zuschlag.", absatzlinks + 240, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Haustier", absatzlinks + 305, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Sonstiges", absatzlinks + 370, doc.Top - tabyacelinks, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Summe", absatzlinks + 475, doc.Top - tabyacelinks, 0)
             '------------------------------------------------------------------------------------------------------
-            ustdirect.ShowTextAligned(0, "Rechnungs-Nr.:    " & rechID, absatzlinks - 5, doc.Top - tabyacelinks + 40, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Rechnungs-Nr.:    " & rechID, absatzlinks - 5, doc.Top - tabyacelinks + 40, 0)
             '------------------------------------------------------------------------------------------------------
             ustdirect.SetFontAndSize(hbase, 16)
-            ustdirect.ShowTextAligned(0, "Rechnung:", absatzlinks - 5, doc.Top - tabyacelinks + 70, 0)
-            ustdirect.ShowTextAligned(0, "Zimmerreservierungen", absatzlinks + 180, doc.Top - tabyacelinks + 70, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Rechnung:", absatzlinks - 5, doc.Top - tabyacelinks + 70, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Zimmerreservierungen", absatzlinks + 180, doc.Top - tabyacelinks + 70, 0)
             '------------------------------------------------------------------------------------------------------
             ustdirect.SetFontAndSize(tbase, 10)
-            ustdirect.ShowTextAligned(0, "Bitte überweisen Sie den ausstehenden Betrag innerhalb von " & zahlungsfrist & " Tagen ab Rechnungsdatum.", absatzlinks - 5, doc.Bottom + 95, 0)
-            ustdirect.ShowTextAligned(0, "Herzlichen Dank im Voraus!", absatzlinks - 5, doc.Bottom + 85, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Bitte überweisen Sie den ausstehenden Betrag innerhalb von " & zahlungsfrist & " Tagen ab Rechnungsdatum.", absatzlinks - 5, doc.Bottom + 95, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Herzlichen Dank im Voraus!", absatzlinks - 5, doc.Bottom + 85, 0)
             '------------------------------------------------------------------------------------------------------
             ustdirect.SetFontAndSize(hbase, 10)
-            ustdirect.ShowTextAligned(0, "Wir danken Ihnen herzlich für Ihren Aufenthalt in der Pension " & My.Settings.firma & ".", absatzlinks - 5, doc.Bottom + 65, 0)
-            ustdirect.ShowTextAligned(0, "Es war uns eine Freude, Sie als Gast bei uns zu haben, und wir freuen uns darauf,", absatzlinks - 5, doc.Bottom + 55, 0)
-            ustdirect.ShowTextAligned(0, "Sie bald wieder begrüßen zu dürfen.", absatzlinks - 5, doc.Bottom + 45, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Wir danken Ihnen herzlich für Ihren Aufenthalt in der Pension " & My.Settings.firma & ".", absatzlinks - 5, doc.Bottom + 65, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Es war uns eine Freude, Sie als Gast bei uns zu haben, und wir freuen uns darauf,", absatzlinks - 5, doc.Bottom + 55, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Sie bald wieder begrüßen zu dürfen.", absatzlinks - 5, doc.Bottom + 45, 0)
             '------------------------------------------------------------------------------------------------------
             ustdirect.SetFontAndSize(tbase, 8)
-            ustdirect.ShowTextAligned(0, My.Settings.bank, absatzlinks - 5, doc.Bottom + 30, 0)
-            ustdirect.ShowTextAligned(0, "BIC: " & My.Settings.bic, absatzlinks - 5, doc.Bottom + 20, 0)
-            ustdirect.ShowTextAligned(0, "Iban: " & My.Settings.iban, absatzlinks - 5, doc.Bottom + 10, 0)
-            ustdirect.ShowTextAligned(0, My.Settings.firma, absatzlinks + 450, doc.Bottom + 30, 0)
-            ustdirect.ShowTextAligned(0, My.Settings.name, absatzlinks + 450, doc.Bottom + 20, 0)
-            ustdirect.ShowTextAligned(0, "UID: " & My.Settings.uid, absatzlinks + 450, doc.Bottom + 10, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.bank, absatzlinks - 5, doc.Bottom + 30, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "BIC: " & My.Settings.bic, absatzlinks - 5, doc.Bottom + 20, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Iban: " & My.Settings.iban, absatzlinks - 5, doc.Bottom + 10, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.firma, absatzlinks + 450, doc.Bottom + 30, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.name, absatzlinks + 450, doc.Bottom + 20, 0)
+            ustdirect.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "UID: " & My.Settings.uid, absatzlinks + 450, doc.Bottom + 10, 0)
 
             RechLogo.Alignment = Element.ALIGN_CENTER
             ' The logo is fitted into 75 x 50pt with its corner at x 470, y 752.
@@ -304,38 +304,37 @@ Public Class pdfcreate
 
     ''' <summary>
     ''' Builds the one-row price table. The table has 90 columns, and the colspans
-    ''' 11+9+8+2+3+9+2+9+2+7+13+15 must add up to 90 so the row is complete. Font style 3 is bold
-    ''' italic.
+    ''' 11+9+8+2+3+9+2+9+2+7+13+15 must add up to 90 so the row is complete.
     ''' </summary>
     Function tabelle_rechnr(Optional ByVal anreise As String = "", Optional ByVal abreise As String = "", Optional ByVal naechte As String = "", Optional ByVal platzhalter01 As String = "", Optional ByVal platzhalter02 As String = "", Optional ByVal personen As String = "", Optional ByVal zimmerpreis As String = "", Optional ByVal ezzuschlag As String = "", Optional ByVal haustier As String = "", Optional ByVal sonstiges As String = "", Optional ByVal summe As String = "")
         ' TABELLE einfügen hier 
         'Format für die tabelle festlegen
         Dim tabelle As PdfPTable = New PdfPTable(90)
-        Dim Schrift As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 9.0F, 3)
+        Dim Schrift As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 9.0F, iTextSharp.text.Font.BOLDITALIC)
         'Zeile 1
-        textfürtabelle(anreise, Schrift, 1, 11, 10, 0, 1, 0) 'anreise
+        textfürtabelle(anreise, Schrift, 1, 11, 10, Element.ALIGN_LEFT, 1, 0) 'anreise
         tabelle.AddCell(eintrag)
-        textfürtabelle(abreise, Schrift, 1, 9, 10, 0, 1, 0) 'abreise
+        textfürtabelle(abreise, Schrift, 1, 9, 10, Element.ALIGN_LEFT, 1, 0) 'abreise
         tabelle.AddCell(eintrag)
-        textfürtabelle(naechte, Schrift, 1, 8, 10, 1, 1, 0) 'nächte
+        textfürtabelle(naechte, Schrift, 1, 8, 10, Element.ALIGN_CENTER, 1, 0) 'nächte
         tabelle.AddCell(eintrag)
-        textfürtabelle(platzhalter01, Schrift, 1, 2, 10, 1, 1, 0) 'leerzeichen
+        textfürtabelle(platzhalter01, Schrift, 1, 2, 10, Element.ALIGN_CENTER, 1, 0) 'leerzeichen
         tabelle.AddCell(eintrag)
-        textfürtabelle(personen, Schrift, 1, 3, 10, 0, 1, 0) 'personen
+        textfürtabelle(personen, Schrift, 1, 3, 10, Element.ALIGN_LEFT, 1, 0) 'personen
         tabelle.AddCell(eintrag)
-        textfürtabelle(zimmerpreis & " " & "€", Schrift, 1, 9, 10, 1, 1, 0) 'preis p.P.
+        textfürtabelle(zimmerpreis & " " & "€", Schrift, 1, 9, 10, Element.ALIGN_CENTER, 1, 0) 'preis p.P.
         tabelle.AddCell(eintrag)
-        textfürtabelle(platzhalter01, Schrift, 1, 2, 10, 0, 1, 0) 'leerzeichen
+        textfürtabelle(platzhalter01, Schrift, 1, 2, 10, Element.ALIGN_LEFT, 1, 0) 'leerzeichen
         tabelle.AddCell(eintrag)
-        textfürtabelle(ezzuschlag & " " & "€", Schrift, 1, 9, 10, 1, 1, 0) 'ez-zuschlag
+        textfürtabelle(ezzuschlag & " " & "€", Schrift, 1, 9, 10, Element.ALIGN_CENTER, 1, 0) 'ez-zuschlag
         tabelle.AddCell(eintrag)
-        textfürtabelle(platzhalter02, Schrift, 1, 2, 10, 2, 1, 0) 'leerzeichen
+        textfürtabelle(platzhalter02, Schrift, 1, 2, 10, Element.ALIGN_RIGHT, 1, 0) 'leerzeichen
         tabelle.AddCell(eintrag)
-        textfürtabelle(haustier & " " & "€", Schrift, 1, 7, 10, 1, 1, 0) 'haustier
+        textfürtabelle(haustier & " " & "€", Schrift, 1, 7, 10, Element.ALIGN_CENTER, 1, 0) 'haustier
         tabelle.AddCell(eintrag)
-        textfürtabelle(sonstiges & " " & "€", Schrift, 1, 13, 10, 1, 1, 0) 'sonst
+        textfürtabelle(sonstiges & " " & "€", Schrift, 1, 13, 10, Element.ALIGN_CENTER, 1, 0) 'sonst
         tabelle.AddCell(eintrag)
-        textfürtabelle(summe & " " & "€", Schrift, 1, 15, 10, 2, 1, 0) 'summe
+        textfürtabelle(summe & " " & "€", Schrift, 1, 15, 10, Element.ALIGN_RIGHT, 1, 0) 'summe
         tabelle.AddCell(eintrag)
 
         tabelle.WidthPercentage = 100.0F
@@ -350,13 +349,13 @@ Public Class pdfcreate
     ''' </summary>
     Function tabelle_summe(Optional ByVal Bezeichnung As String = "", Optional ByVal summe As String = "")
         Dim tabelle As PdfPTable = New PdfPTable(90)
-        Dim Schrift As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 12.0F, 3)
+        Dim Schrift As Font = iTextSharp.text.FontFactory.GetFont(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Fonts) & "\Comic.ttf", 12.0F, iTextSharp.text.Font.BOLDITALIC)
         'Zeile 1
-        textfürtabelle("", Schrift, 1, 55, 10, 0, 1, 0) 'anreise
+        textfürtabelle("", Schrift, 1, 55, 10, Element.ALIGN_LEFT, 1, 0) 'anreise
         tabelle.AddCell(eintrag)
-        textfürtabelle(Bezeichnung, Schrift, 1, 20, 10, 0, 1, 0) 'anreise
+        textfürtabelle(Bezeichnung, Schrift, 1, 20, 10, Element.ALIGN_LEFT, 1, 0) 'anreise
         tabelle.AddCell(eintrag)
-        textfürtabelle(summe, Schrift, 1, 15, 10, 2, 1, 0) 'summe
+        textfürtabelle(summe, Schrift, 1, 15, 10, Element.ALIGN_RIGHT, 1, 0) 'summe
         tabelle.AddCell(eintrag)
 
         tabelle.WidthPercentage = 100.0F
@@ -367,11 +366,11 @@ Public Class pdfcreate
     End Function
 
     ''' <summary>
-    ''' Returns nothing and hands the cell back through the field eintrag. align takes 0, 1 or 2 for
-    ''' left, centre and right. rahmen 0 means no border, and groesse is the minimum row height.
+    ''' Returns nothing and hands the cell back through the field eintrag. rahmen 0 means no
+    ''' border, and groesse is the minimum row height.
     ''' farbeindex 1 to 4 pick white, light gray, green or red, and anything else gives black.
     ''' </summary>
-    Function textfürtabelle(ByVal bezeichner As String, ByVal format As Font, Optional ByVal farbeindex As Integer = 1, Optional ByVal zellen As Integer = 1, Optional ByVal groesse As Integer = 10, Optional align As FontStyle = 0, Optional zeilen As Integer = 1, Optional rahmen As Integer = 15)
+    Function textfürtabelle(ByVal bezeichner As String, ByVal format As Font, Optional ByVal farbeindex As Integer = 1, Optional ByVal zellen As Integer = 1, Optional ByVal groesse As Integer = 10, Optional align As Integer = Element.ALIGN_LEFT, Optional zeilen As Integer = 1, Optional rahmen As Integer = 15)
         Dim farbe As BaseColor
         Dim zelle As PdfPCell = New PdfPCell(New Phrase(bezeichner, format))
         If farbeindex = 1 Then

@@ -89,7 +89,7 @@ Public Class SammelrechnungPdf
         Dim tempdatei As New FileStream(Application.StartupPath & "\Temp.pdf", FileMode.Create)
         Dim pWriter As PdfWriter = PdfWriter.GetInstance(doc, tempdatei)
         Dim fontText = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10)
-        Dim fontTextkursiv = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10, 2)
+        Dim fontTextkursiv = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 10, iTextSharp.text.Font.ITALIC)
 
         doc.Open()
 
@@ -211,7 +211,7 @@ Public Class SammelrechnungPdf
             over.ShowTextAligned(PdfContentByte.ALIGN_LEFT, My.Settings.name, x + 450, doc.Bottom + 20, 0)
             over.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "UID: " & My.Settings.uid, x + 450, doc.Bottom + 10, 0)
 
-            p_logo.Alignment = 1
+            p_logo.Alignment = Element.ALIGN_CENTER
             ' Logo corner at 565 - 95 = 470, 832 - 80 = 752. ScaleToFit keeps it within 75 x 50.
             p_logo.SetAbsolutePosition(doc.Right - 95, doc.Top - 80)
             over.AddImage(p_logo)
@@ -255,38 +255,37 @@ Public Class SammelrechnungPdf
     Function tabelle_rechnr(anreise As String, abreise As String, naechte As String, vorname As String, nachname As String, personen As String, ppnacht As String, ezzuschlag As String, haustier As String, summe As String, vorgangsnummer As String)
 
         Dim tabelle = New PdfPTable(90)
-        ' Style 3 is bold italic.
-        Dim font = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 7, 3)
+        Dim font = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 7, iTextSharp.text.Font.BOLDITALIC)
 
 
-        textfürtabelle(anreise, font, 1, 8, 10, Drawing.FontStyle.Regular, 1, 0)
+        textfürtabelle(anreise, font, 1, 8, 10, Element.ALIGN_LEFT, 1, 0)
         tabelle.AddCell(eintrag)
 
-        textfürtabelle(abreise, font, 1, 7, 10, Drawing.FontStyle.Regular, 1, 0)
+        textfürtabelle(abreise, font, 1, 7, 10, Element.ALIGN_LEFT, 1, 0)
         tabelle.AddCell(eintrag)
-        textfürtabelle(naechte, font, 1, 6, 10, Drawing.FontStyle.Bold, 1, 0)
+        textfürtabelle(naechte, font, 1, 6, 10, Element.ALIGN_CENTER, 1, 0)
         tabelle.AddCell(eintrag)
-        textfürtabelle(vorname, font, 1, 8, 10, Drawing.FontStyle.Regular, 1, 0)
+        textfürtabelle(vorname, font, 1, 8, 10, Element.ALIGN_LEFT, 1, 0)
 
         tabelle.AddCell(eintrag)
-        textfürtabelle(nachname, font, 1, 8, 10, Drawing.FontStyle.Regular, 1, 0)
+        textfürtabelle(nachname, font, 1, 8, 10, Element.ALIGN_LEFT, 1, 0)
         tabelle.AddCell(eintrag)
-        textfürtabelle(personen, font, 1, 5, 10, Drawing.FontStyle.Bold, 1, 0)
+        textfürtabelle(personen, font, 1, 5, 10, Element.ALIGN_CENTER, 1, 0)
 
         tabelle.AddCell(eintrag)
         ' CDbl uses the current culture. A value that is not numeric throws here.
-        textfürtabelle(Format(CDbl(ppnacht), "0.00") & " €", font, 1, 7, 10, Drawing.FontStyle.Italic, 1, 0)
+        textfürtabelle(Format(CDbl(ppnacht), "0.00") & " €", font, 1, 7, 10, Element.ALIGN_RIGHT, 1, 0)
 
         tabelle.AddCell(eintrag)
-        textfürtabelle(Format(CDbl(ezzuschlag), "0.00") & " €", font, 1, 9, 10, Drawing.FontStyle.Italic, 1, 0)
+        textfürtabelle(Format(CDbl(ezzuschlag), "0.00") & " €", font, 1, 9, 10, Element.ALIGN_RIGHT, 1, 0)
         tabelle.AddCell(eintrag)
 
-        textfürtabelle(vorgangsnummer, font, 1, 13, 10, Drawing.FontStyle.Italic, 1, 0)
+        textfürtabelle(vorgangsnummer, font, 1, 13, 10, Element.ALIGN_RIGHT, 1, 0)
         tabelle.AddCell(eintrag)
-        textfürtabelle(Format(CDbl(haustier), "0.00") & " €", font, 1, 8, 10, Drawing.FontStyle.Italic, 1, 0)
+        textfürtabelle(Format(CDbl(haustier), "0.00") & " €", font, 1, 8, 10, Element.ALIGN_RIGHT, 1, 0)
 
         tabelle.AddCell(eintrag)
-        textfürtabelle(Format(CDbl(summe), "0.00") & " €", font, 1, 16, 10, Drawing.FontStyle.Italic, 1, 0)
+        textfürtabelle(Format(CDbl(summe), "0.00") & " €", font, 1, 16, 10, Element.ALIGN_RIGHT, 1, 0)
 
         tabelle.AddCell(eintrag)
         ' Side effect: every row adds to the running net total. All rows must be added before the
@@ -303,7 +302,7 @@ Public Class SammelrechnungPdf
     ''' Returns nothing. The cell is handed back through the field eintrag, so each call must be
     ''' followed by AddCell before the next call overwrites it.
     ''' </summary>
-    Function textfürtabelle(bezeichner As String, format As Font, Optional farbeindex As Integer = 1, Optional zellen As Integer = 1, Optional groesse As Integer = 10, Optional align As Drawing.FontStyle = Drawing.FontStyle.Regular, Optional zeilen As Integer = 1,
+    Function textfürtabelle(bezeichner As String, format As Font, Optional farbeindex As Integer = 1, Optional zellen As Integer = 1, Optional groesse As Integer = 10, Optional align As Integer = Element.ALIGN_LEFT, Optional zeilen As Integer = 1,
    Optional rahmen As Integer = 15)
 
         Dim eintrag = New PdfPCell(New Phrase(bezeichner, format))
@@ -325,8 +324,6 @@ Public Class SammelrechnungPdf
         eintrag.Rowspan = zeilen
         eintrag.Colspan = zellen
         eintrag.UseVariableBorders = False
-        ' The FontStyle value is used as an iText alignment: Regular 0 = left, Bold 1 = center,
-        ' Italic 2 = right.
         eintrag.HorizontalAlignment = align
         eintrag.MinimumHeight = groesse
         eintrag.BackgroundColor = farbe
@@ -340,17 +337,17 @@ Public Class SammelrechnungPdf
         ' Colspans 55 + 20 + 15 fill the 90 columns, putting label and amount in the right-hand
         ' part.
         Dim tabelle = New PdfPTable(90)
-        Dim font = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 12, 3)
+        Dim font = FontFactory.GetFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\Comic.ttf", 12, iTextSharp.text.Font.BOLDITALIC)
 
 
-        textfürtabelle("", font, 1, 55, 10, Drawing.FontStyle.Regular, 1, 0)
+        textfürtabelle("", font, 1, 55, 10, Element.ALIGN_LEFT, 1, 0)
         tabelle.AddCell(eintrag)
-        textfürtabelle(Bezeichnung, font, 1, 20, 10, Drawing.FontStyle.Regular, 1, 0)
+        textfürtabelle(Bezeichnung, font, 1, 20, 10, Element.ALIGN_LEFT, 1, 0)
 
         tabelle.AddCell(eintrag)
 
 
-        textfürtabelle(summe, font, 1, 15, 10, Drawing.FontStyle.Italic, 1, 0)
+        textfürtabelle(summe, font, 1, 15, 10, Element.ALIGN_RIGHT, 1, 0)
         tabelle.AddCell(eintrag)
         tabelle.WidthPercentage = 102
         tabelle.SpacingBefore = 0
